@@ -56,6 +56,8 @@ Public Class Form1
                 MsgBox(err.Message)
             Next
             Me.Close()
+            ' The list is not loaded: Form1_Load stops here and does not go on with a closed form.
+            Throw
 
         Finally
             scsd.Dispose()

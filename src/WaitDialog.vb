@@ -1,0 +1,3 @@
+Public Class WaitDialog
+
+End Class
