@@ -331,8 +331,9 @@ Public Class Form1
         ResultDialog = MessageBox.Show("Do you want to Delete this Object?", "", MessageBoxButtons.YesNo, MessageBoxIcon.Asterisk, System.Windows.Forms.MessageBoxDefaultButton.Button2)
 
         If ResultDialog = Windows.Forms.DialogResult.Yes Then
-            ' The grid reports -1 when it has no current row, for example when the list is empty.
-            If Me.DataGrid1.CurrentRowIndex = -1 Then
+            ' The grid reports -1 when it has no current row, or the index of its new-row line, past
+            ' the table's rows, when that line is current, for example when the list is empty.
+            If Me.DataGrid1.CurrentRowIndex = -1 Or Me.DataGrid1.CurrentRowIndex >= Me.DT_ScanStuff.Rows.Count Then
                 Exit Sub
             End If
 
