@@ -12,7 +12,7 @@ Public Class SelectServerForm
 
         ' The wait dialog stays up while Form1_Load pulls the list, until WaitDialog.Close.
         WaitDialog.Show()
-        WaitDialog.Refresh()
+        Application.DoEvents()
         Me.DialogResult = Windows.Forms.DialogResult.OK
     End Sub
 

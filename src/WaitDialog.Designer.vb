@@ -24,7 +24,7 @@ Partial Class WaitDialog
         Me.Label1.Location = New System.Drawing.Point(10, 20)
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(220, 20)
-        Me.Label1.Text = "Loading object list, please wait..."
+        Me.Label1.Text = "Loading object list..."
         Me.Label1.TextAlign = System.Drawing.ContentAlignment.TopCenter
         '
         'WaitDialog
