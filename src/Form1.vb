@@ -32,9 +32,11 @@ Public Class Form1
     End Sub
 
     Private Sub PullData()
+        ' The server account is a setting (App.config), not part of the program.
         Dim ConnStr As String = "Provider=SQLOLEDB; Data Source=" & _
             DBServer & ";Initial Catalog=" & _
-            DBName & ";User Id=sa;Password=<password>"
+            DBName & ";User Id=" & Configuration.ConfigurationManager.AppSettings("DBUserID") & _
+            ";Password=" & Configuration.ConfigurationManager.AppSettings("DBPassword")
         Dim SQLCom As String
         Dim scsd As System.Data.SqlServerCe.SqlCeRemoteDataAccess = Nothing
 
@@ -85,6 +87,8 @@ Public Class Form1
             DT_StuffDetail.PrimaryKey = cols
         Catch ex As Exception
             MsgBox(ex.Message)
+            ' With no lookup table, Form1_Load stops here and does not switch the scanner on.
+            Throw
         End Try
     End Sub
 
@@ -289,35 +293,37 @@ Public Class Form1
 
         If Me.SaveFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
             Try
-                Dim xmlw As New System.Xml.XmlTextWriter _
+                Using xmlw As New System.Xml.XmlTextWriter _
                 (New IO.FileStream(Me.SaveFileDialog1.FileName, IO.FileMode.Create), _
                 System.Text.Encoding.Unicode)
 
-                Dim newRow As DataRow
+                    Dim newRow As DataRow
 
-                For Each Row As DataRow In DT_ScanStuff.Rows
-                    newRow = DT_Save.NewRow
-                    newRow("OBJECT_NO") = Row("OBJECT_NO")
-                    newRow("OBJECT_NAME") = Row("OBJECT_NAME")
-                    newRow("SCAN_USER") = UserID
-                    ' SCAN_DATE is the day of saving. TIME_STAMP keeps the moment each item was
-                    ' scanned.
-                    newRow("SCAN_DATE") = Date.Now.ToString("dd/MM/yyyy")
-                    newRow("TIME_STAMP") = Row("TIME_STAMP")
-                    DT_Save.Rows.Add(newRow)
+                    For Each Row As DataRow In DT_ScanStuff.Rows
+                        newRow = DT_Save.NewRow
+                        newRow("OBJECT_NO") = Row("OBJECT_NO")
+                        newRow("OBJECT_NAME") = Row("OBJECT_NAME")
+                        newRow("SCAN_USER") = UserID
+                        ' SCAN_DATE is the day of saving. TIME_STAMP keeps the moment each item was
+                        ' scanned.
+                        newRow("SCAN_DATE") = Date.Now.ToString("dd/MM/yyyy")
+                        newRow("TIME_STAMP") = Row("TIME_STAMP")
+                        DT_Save.Rows.Add(newRow)
 
-                Next
-                ' IgnoreSchema writes only the rows, with no inline schema.
-                DT_Save.WriteXml(xmlw, _
-                    System.Data.XmlWriteMode.IgnoreSchema)
-                xmlw.Close()
+                    Next
+                    ' IgnoreSchema writes only the rows, with no inline schema.
+                    DT_Save.WriteXml(xmlw, _
+                        System.Data.XmlWriteMode.IgnoreSchema)
+                    xmlw.Close()
+                End Using
                 MsgBox("Save File Completed")
 
-                ' DT_Save is cleared after each save. Otherwise the next save would add the same
-                ' OBJECT_NO again and break its primary key.
+                ' DT_Save is cleared after each save, failed ones too. Otherwise the next save would
+                ' add the same OBJECT_NO again and break its primary key.
                 DT_Save.Clear()
 
             Catch ex As Exception
+                DT_Save.Clear()
                 MsgBox(ex.Message)
 
             End Try
