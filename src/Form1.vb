@@ -190,7 +190,7 @@ Public Class Form1
             ' Scanned text is used as read. Typed entries are trimmed first.
             Dim strScanNewItemNo As String = readerData.Text
             Dim RowFind As DataRow
-            Dim DT_Find As DataRow
+            Dim DetailRow As DataRow
             Dim newRow As DataRow
 
             ' Show in Scan Textbox
@@ -202,14 +202,14 @@ Public Class Form1
             ' rather than by an exception from Rows.Add.
             If RowFind Is Nothing Then
                 ' a Valid Barcode
-                DT_Find = DT_StuffDetail.Rows.Find(strScanNewItemNo)
+                DetailRow = DT_StuffDetail.Rows.Find(strScanNewItemNo)
                 newRow = DT_ScanStuff.NewRow
                 newRow("OBJECT_NO") = strScanNewItemNo
 
                 ' Numbers not in the pulled list are still added, with an empty name, so
                 ' unregistered items show up as blank rows.
-                If Not DT_Find Is Nothing Then
-                    newRow("OBJECT_NAME") = DT_Find("OBJECT_NAME")
+                If Not DetailRow Is Nothing Then
+                    newRow("OBJECT_NAME") = DetailRow("OBJECT_NAME")
 
                 Else
                     newRow("OBJECT_NAME") = ""
@@ -236,7 +236,7 @@ Public Class Form1
         If e.KeyCode = Keys.Enter And Not (Me.TbxScanData.Text.Trim = "") Then
             Dim strScanNewItemNo As String = Me.TbxScanData.Text.Trim
             Dim RowFind As DataRow
-            Dim DT_Find As DataRow
+            Dim DetailRow As DataRow
             Dim newRow As DataRow
 
             'Search in DT_Scan
@@ -244,12 +244,12 @@ Public Class Form1
 
             If RowFind Is Nothing Then
                 ' a Valid Barcode
-                DT_Find = DT_StuffDetail.Rows.Find(strScanNewItemNo)
+                DetailRow = DT_StuffDetail.Rows.Find(strScanNewItemNo)
                 newRow = DT_ScanStuff.NewRow
                 newRow("OBJECT_NO") = strScanNewItemNo
 
-                If Not DT_Find Is Nothing Then
-                    newRow("OBJECT_NAME") = DT_Find("OBJECT_NAME")
+                If Not DetailRow Is Nothing Then
+                    newRow("OBJECT_NAME") = DetailRow("OBJECT_NAME")
 
                 Else
                     newRow("OBJECT_NAME") = ""
