@@ -284,9 +284,9 @@ Public Class Form1
     End Sub
 
     Private Sub BtnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSave.Click
-        Const PathDB As String = "PersonStuffCheck"
+        Const FilePrefix As String = "PersonStuffCheck"
         ' The timestamp in the name gives each save a new default file, to the second.
-        Dim FileName As String = PathDB & "-" & _
+        Dim FileName As String = FilePrefix & "-" & _
         Date.Now.ToString("yyyyMMdd-HHmmss") & ".xml"
 
         Me.SaveFileDialog1.FileName = FileName
