@@ -1,4 +1,4 @@
-Public Class JobTests
+Public Class Form1Tests
     Private ReadOnly User As New UserSession
 
     Private Shared Function Rows(ByVal window As Form1) As DataTable
